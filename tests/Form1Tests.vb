@@ -1,5 +1,3 @@
-Imports System.Text.RegularExpressions
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ' Form1 をプログラムと同じように作って表示し、そのコントロールを操作するテスト
