@@ -34,6 +34,7 @@ Public Class Form1
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
 
         ' ドットマトリクス用バッファを作成
+        _bmp1.Dispose()                                                         ' 前回のバッファを解放
         If TextBox1.Text <> "" Then
             _bmp1 = New Bitmap(DefX * Len(TextBox1.Text), 16)
         Else
@@ -51,6 +52,9 @@ Public Class Form1
             ' next character's columns.
             RetG.DrawString(Mid(str, i + 1, 1), RetFont, Brushes.Black, 16 * i, 0, sf)
         Next
+        RetG.Dispose()                                                          ' 描画用のリソースを解放
+        RetFont.Dispose()
+        sf.Dispose()
 
         ' ドットマトリクス用バッファをペインに出力
         PictureBox1.Invalidate()
@@ -135,17 +139,18 @@ Public Class Form1
     Private Sub PictureBox2_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox2.MouseMove
         Dim bufG As Graphics = Graphics.FromImage(_bmp2)                                            ' _bmp2用のグラフィック設定
         If e.Button = Windows.Forms.MouseButtons.Left Then                                          ' マウス左ボタンクリック時には
-            ' Snaps the cursor to its cell. For e.X=37, CInt(3.2) is 3, so the dot starts at x=31,
+            ' Snaps the cursor to its cell. For e.X=37, Int(3.7) is 3, so the dot starts at x=31,
             ' one pixel inside the cell border.
             bufG.FillEllipse(Brushes.Red,                                                           ' 赤色の円を描画
-                             DefDotX * CInt(e.X / DefDotX - 0.5) + 1,                               '    大きさを
-                             DefDotY * CInt(e.Y / DefDotY - 0.5) + 1, DefDotX - 2, DefDotY - 2)     '    設定する
+                             DefDotX * CInt(Int(e.X / DefDotX)) + 1,                                '    大きさを
+                             DefDotY * CInt(Int(e.Y / DefDotY)) + 1, DefDotX - 2, DefDotY - 2)      '    設定する
         End If
         If e.Button = Windows.Forms.MouseButtons.Right Then                                         ' マウス右ボタンクリック時には
             bufG.FillEllipse(Brushes.Gray,                                                          ' 灰色の円を描画
-                             DefDotX * CInt(e.X / DefDotX - 0.5) + 1,                               '    大きさを
-                             DefDotY * CInt(e.Y / DefDotY - 0.5) + 1, DefDotX - 2, DefDotY - 2)     '    設定する
+                             DefDotX * CInt(Int(e.X / DefDotX)) + 1,                                '    大きさを
+                             DefDotY * CInt(Int(e.Y / DefDotY)) + 1, DefDotX - 2, DefDotY - 2)      '    設定する
         End If
+        bufG.Dispose()                                                                              ' _bmp2用のグラフィックを解放
         ' Drawing goes only to _bmp2, and the Paint handler copies it to the screen.
         PictureBox2.Invalidate()                                                                    ' 再描画
     End Sub
@@ -163,6 +168,7 @@ Public Class Form1
                                  DefDotY * j + 1, DefDotX - 2, DefDotY - 2) '    設定する
             Next
         Next
+        bufG.Dispose()                                              ' _bmp2用のグラフィックを解放
         PictureBox2.Invalidate()                                    ' 再描画
     End Sub
     ' ★★★ ↑↑↑ ビットエディタ用バッファをクリア ↑↑↑ ★★★
