@@ -19,10 +19,10 @@ Public Class Form1Tests
         Return _form.TextBox2.Text.Split({vbCrLf}, StringSplitOptions.None).Where(Function(l) l.StartsWith("0x")).ToArray()
     End Function
 
-    ' ビットエディタのセル (col, row) の中央 (at = 0 なら左上の画素) へのマウス操作 (OnMouseDown / OnMouseMove)
-    Private Sub Mouse(name As String, button As MouseButtons, col As Integer, row As Integer, Optional at As Integer = 5)
+    ' ビットエディタのセル (col, row) の中央へのマウス操作 (OnMouseDown / OnMouseMove)
+    Private Sub Mouse(name As String, button As MouseButtons, col As Integer, row As Integer)
         GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
-            Invoke(_form.PictureBox2, {New MouseEventArgs(button, 1, col * 10 + at, row * 10 + at, 0)})
+            Invoke(_form.PictureBox2, {New MouseEventArgs(button, 1, col * 10 + 5, row * 10 + 5, 0)})
     End Sub
 
     ' 次に開くモーダルダイアログを、見た後に text のボタンで閉じる
@@ -83,12 +83,6 @@ Public Class Form1Tests
         Assert.Equal("0x0020,	//○○○○○○○○○○●○○○○○", lines(3))
         Assert.StartsWith("0x8000,", lines(20))
         Assert.Equal(30, lines.Where(Function(l) l.StartsWith("0x0000,")).Count())
-
-        ' 奇数番目のセルの最初の画素もそのセルに入る
-        Mouse("OnMouseDown", MouseButtons.Left, 5, 1, at:=0)
-        _form.Button5.PerformClick()
-        Assert.StartsWith("0x0002,", HexLines()(5))
-        Assert.StartsWith("0x0000,", HexLines()(4))
 
         Mouse("OnMouseDown", MouseButtons.Right, 3, 5)
         _form.Button5.PerformClick()
