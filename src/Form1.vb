@@ -4,12 +4,12 @@ Public Class Form1
     Const DefY = 16         ' 基本縦サイズ
     Const DefDotX = 10      ' ビットエディタ描画用の横ドットサイズ
     Const DefDotY = 10      ' ビットエディタ描画用の縦ドットサイズ
-    Private _bmp1 As New Bitmap(DefX, 16)       ' 文字列用の描画バッファ
+    Private _bmp1 As New Bitmap(DefX, DefY)     ' 文字列用の描画バッファ
     ''' <summary>
-    ''' Must stay DefX*DefDotX by DefY*DefDotY. Button3 and Button5 address cells by these
-    ''' constants, and Load sizes PictureBox2 to match so mouse coordinates equal bitmap pixels.
+    ''' Button3 and Button5 address cells by these constants, and Load sizes PictureBox2 to match
+    ''' so mouse coordinates equal bitmap pixels.
     ''' </summary>
-    Private _bmp2 As New Bitmap(320, 160)       ' ドットマトリクスビットエディタ用の描画バッファ
+    Private _bmp2 As New Bitmap(DefX * DefDotX, DefY * DefDotY)   ' ドットマトリクスビットエディタ用の描画バッファ
 
     ' このフォームがロードされたときの処理
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -36,9 +36,9 @@ Public Class Form1
         ' ドットマトリクス用バッファを作成
         _bmp1.Dispose()                                                         ' 前回のバッファを解放
         If TextBox1.Text <> "" Then
-            _bmp1 = New Bitmap(DefX * Len(TextBox1.Text), 16)
+            _bmp1 = New Bitmap(DefX * Len(TextBox1.Text), DefY)
         Else
-            _bmp1 = New Bitmap(DefX, 16)
+            _bmp1 = New Bitmap(DefX, DefY)
         End If
         Dim str As String = TextBox1.Text                                                                       ' 描画文字列を変数に代入
         Dim RetFont As New Font(TextBox1.Font.Name, TextBox1.Font.Size, TextBox1.Font.Style)                    ' 描画フォント名を設定
@@ -94,7 +94,7 @@ Public Class Form1
     ' ★★★ ↓↓↓ 自作ドット変換処理 ↓↓↓ ★★★
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         Dim sb As String = ""
-        For j As Integer = 0 To 31
+        For j As Integer = 0 To DefX - 1
             If (j Mod 16) = 0 Then
                 sb = sb & Chr(13) & Chr(10)
             End If
@@ -159,7 +159,7 @@ Public Class Form1
     ' ★★★ ↓↓↓ ビットエディタ用バッファをクリア ↓↓↓ ★★★
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Dim bufG As Graphics = Graphics.FromImage(_bmp2)            ' _bmp2用のグラフィック設定
-        For i As Integer = 0 To 31
+        For i As Integer = 0 To DefX - 1
             For j As Integer = (DefY - 1) To 0 Step -1
                 ' A gray dot covers any red dot at the same spot, so this resets every cell to
                 ' off. Form1_Load calls it so the editor starts with all cells off.
